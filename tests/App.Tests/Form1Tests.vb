@@ -50,7 +50,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub EachPairSetsItsInputAndColours()
+    Public Sub EachPairColoursItsButtons()
         For Each pair In Pairs()
             pair(0).PerformClick()
             Assert.Equal(Color.MistyRose, pair(0).BackColor)
