@@ -210,6 +210,7 @@ Public Class Form1
             Label3.Visible = False
             Label4.Visible = False
             Label5.Visible = False
+            Panel1.Visible = False
             Label7.Text = "__"
         End If
     End Sub

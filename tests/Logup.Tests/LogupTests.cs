@@ -121,6 +121,7 @@ public class LogupTests : IDisposable
     public void RegistrarStoresTheClientThenItsAccountAndCloses()
     {
         Fill();
+        Assert.NotEqual('\0', Field<TextBox>("txt_password").PasswordChar);
         Register(() => form.IsDisposed);
 
         Assert.Empty(messages);

@@ -171,6 +171,7 @@ namespace Super.ViewModels
         {
             if (verificarComboBoxs())
             {
+                btn_registrar.Enabled = false;
                 var data = new
                 {
                     first_name = txt_nombre.Text,
@@ -220,6 +221,7 @@ namespace Super.ViewModels
                         this.Close();
                     }
                 }
+                btn_registrar.Enabled = true;
             }
         }
 
@@ -443,6 +445,7 @@ namespace Super.ViewModels
             txt_password.Anchor = AnchorStyles.Top;
             txt_password.Location = new Point(279, 485);
             txt_password.Name = "txt_password";
+            txt_password.PasswordChar = '*';
             txt_password.Size = new Size(411, 27);
             txt_password.TabIndex = 44;
             // 
