@@ -81,8 +81,7 @@ namespace Super.ViewModels
                         string jsonResponse = await response.Content.ReadAsStringAsync();
                         // Deserialization runs inside the try, so malformed JSON is also reported
                         // as an error and gives null.
-                        Customer miModelo = Newtonsoft.Json.JsonConvert.DeserializeObject<Customer>(jsonResponse);
-                        return miModelo;
+                        return Newtonsoft.Json.JsonConvert.DeserializeObject<Customer>(jsonResponse);
                     }
                     else
                     {
@@ -104,7 +103,7 @@ namespace Super.ViewModels
         /// </summary>
         private static async Task<Customer> DeleteCustomerAsync(int customerId)
         {
-            string apiUrl = Router.Customer + "/" + (customerId).ToString();
+            string apiUrl = Router.Customer + "/" + customerId.ToString();
 
             using (HttpClient httpClient = new HttpClient())
             {
@@ -115,8 +114,7 @@ namespace Super.ViewModels
                     if (response.IsSuccessStatusCode)
                     {
                         string jsonResponse = await response.Content.ReadAsStringAsync();
-                        Customer miModelo = Newtonsoft.Json.JsonConvert.DeserializeObject<Customer>(jsonResponse);
-                        return miModelo;
+                        return Newtonsoft.Json.JsonConvert.DeserializeObject<Customer>(jsonResponse);
                     }
                     else
                     {
@@ -146,8 +144,7 @@ namespace Super.ViewModels
                     if (response.IsSuccessStatusCode)
                     {
                         string jsonResponse = await response.Content.ReadAsStringAsync();
-                        User miModelo = Newtonsoft.Json.JsonConvert.DeserializeObject<User>(jsonResponse);
-                        return miModelo;
+                        return Newtonsoft.Json.JsonConvert.DeserializeObject<User>(jsonResponse);
                     }
                     else
                     {
@@ -167,7 +164,7 @@ namespace Super.ViewModels
         /// Registration runs in two steps, client first and login account second; any null from a
         /// step stops the sequence after that step has already shown its own message.
         /// </summary>
-        private async void button1_Click(object sender, EventArgs e)
+        private async void btn_registrar_Click(object sender, EventArgs e)
         {
             if (verificarComboBoxs())
             {
@@ -438,7 +435,7 @@ namespace Super.ViewModels
             btn_registrar.TabIndex = 40;
             btn_registrar.Text = "Registrar";
             btn_registrar.UseVisualStyleBackColor = false;
-            btn_registrar.Click += button1_Click;
+            btn_registrar.Click += btn_registrar_Click;
             // 
             // txt_password
             // 
