@@ -1,22 +1,22 @@
 Namespace SUPER
 Public Class Form1
     ''' <summary>
-    ''' Z counts every input button click, and only RESET sets it back to 0.
+    ''' ClickCount counts every input button click, and only RESET sets it back to 0.
     ''' </summary>
-    Dim Z As Integer = 0
+    Dim ClickCount As Integer = 0
     ''' <summary>
-    ''' L1 to L9 hold 0 or 1 for the nine inputs. They start at 0 while neither button of their pair
+    ''' Input1 to Input9 hold 0 or 1 for the nine inputs. They start at 0 while neither button of their pair
     ''' is coloured, so an untouched input already counts as 0.
     ''' </summary>
-    Dim L1 As Single = 0
-    Dim L2 As Single = 0
-    Dim L3 As Single = 0
-    Dim L4 As Single = 0
-    Dim L5 As Single = 0
-    Dim L6 As Single = 0
-    Dim L7 As Single = 0
-    Dim L8 As Single = 0
-    Dim L9 As Single = 0
+    Dim Input1 As Single = 0
+    Dim Input2 As Single = 0
+    Dim Input3 As Single = 0
+    Dim Input4 As Single = 0
+    Dim Input5 As Single = 0
+    Dim Input6 As Single = 0
+    Dim Input7 As Single = 0
+    Dim Input8 As Single = 0
+    Dim Input9 As Single = 0
     Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         Close()
     End Sub
@@ -37,9 +37,9 @@ Public Class Form1
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Button2.BackColor = Color.LightGray
         Button1.BackColor = Color.MistyRose
-        L1 = 1
+        Input1 = 1
         ' This is counted even if the input was already 1.
-        Z = Z + 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         Button1.BackColor = Color.LightGray
@@ -67,130 +67,129 @@ Public Class Form1
         Label5.Visible = False
         ' Load does not hide Label9. There it is out of sight only because it sits inside Panel1.
         Label9.Visible = False
-        L1 = 0
-        L2 = 0
-        L3 = 0
-        L4 = 0
-        L5 = 0
-        L6 = 0
-        L7 = 0
-        L8 = 0
-        L9 = 0
+        Input1 = 0
+        Input2 = 0
+        Input3 = 0
+        Input4 = 0
+        Input5 = 0
+        Input6 = 0
+        Input7 = 0
+        Input8 = 0
+        Input9 = 0
         Panel1.Visible = False
-        Z = 0
+        ClickCount = 0
         ' "__" matches the designer text and stands for no count shown.
         Label7.Text = "__"
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Button1.BackColor = Color.LightGray
         Button2.BackColor = Color.PowderBlue
-        L1 = 0
-        Z = Z + 1
+        Input1 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         Button3.BackColor = Color.LightGray
         Button4.BackColor = Color.MistyRose
-        L2 = 1
-        Z = Z + 1
+        Input2 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Button4.BackColor = Color.LightGray
         Button3.BackColor = Color.PowderBlue
-        L2 = 0
-        Z = Z + 1
+        Input2 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Button5.BackColor = Color.LightGray
         Button6.BackColor = Color.MistyRose
-        L3 = 1
-        Z = Z + 1
+        Input3 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Button6.BackColor = Color.LightGray
         Button5.BackColor = Color.PowderBlue
-        L3 = 0
-        Z = Z + 1
+        Input3 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         Button7.BackColor = Color.LightGray
         Button8.BackColor = Color.MistyRose
-        L4 = 1
-        Z = Z + 1
+        Input4 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Button8.BackColor = Color.LightGray
         Button7.BackColor = Color.PowderBlue
-        L4 = 0
-        Z = Z + 1
+        Input4 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         Button9.BackColor = Color.LightGray
         Button10.BackColor = Color.MistyRose
-        L5 = 1
-        Z = Z + 1
+        Input5 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Button10.BackColor = Color.LightGray
         Button9.BackColor = Color.PowderBlue
-        L5 = 0
-        Z = Z + 1
+        Input5 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Button11.BackColor = Color.LightGray
         Button12.BackColor = Color.MistyRose
-        L6 = 1
-        Z = Z + 1
+        Input6 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         Button12.BackColor = Color.LightGray
         Button11.BackColor = Color.PowderBlue
-        L6 = 0
-        Z = Z + 1
+        Input6 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         Button13.BackColor = Color.LightGray
         Button14.BackColor = Color.MistyRose
-        L7 = 1
-        Z = Z + 1
+        Input7 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         Button14.BackColor = Color.LightGray
         Button13.BackColor = Color.PowderBlue
-        L7 = 0
-        Z = Z + 1
+        Input7 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         Button15.BackColor = Color.LightGray
         Button16.BackColor = Color.MistyRose
-        L8 = 1
-        Z = Z + 1
+        Input8 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         Button16.BackColor = Color.LightGray
         Button15.BackColor = Color.PowderBlue
-        L8 = 0
-        Z = Z + 1
+        Input8 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         Button17.BackColor = Color.LightGray
         Button18.BackColor = Color.MistyRose
-        L9 = 1
-        Z = Z + 1
+        Input9 = 1
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
         Button18.BackColor = Color.LightGray
         Button17.BackColor = Color.PowderBlue
-        L9 = 0
-        Z = Z + 1
+        Input9 = 0
+        ClickCount = ClickCount + 1
     End Sub
     Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
         ' The count is taken when Set Input is pressed, and that press is not counted itself. All
         ' inputs start at 0 and four must be 1, so a win needs at least four clicks.
-        Dim C1 As String = Z
         ' Only one input pattern lights the word: inputs 1 to 9 as 0,1,1,0,1,0,0,0,1. Every other
         ' setting takes the Else branch. The pattern is fixed here and is not derived from the
         ' circuit picture.
-        If L1 = 0 And L2 = 1 And L3 = 1 And L4 = 0 And L5 = 1 And L6 = 0 And L7 = 0 And L8 = 0 And L9 = 1 Then
+        If Input1 = 0 And Input2 = 1 And Input3 = 1 And Input4 = 0 And Input5 = 1 And Input6 = 0 And Input7 = 0 And Input8 = 0 And Input9 = 1 Then
             Label1.Visible = True
             Label2.Visible = True
             Label3.Visible = True
@@ -198,7 +197,7 @@ Public Class Form1
             Label5.Visible = True
             Label9.Visible = True
             Label7.ForeColor = Color.LimeGreen
-            Label7.Text = C1
+            Label7.Text = ClickCount
             ' Panel1 holds the letter labels and the "!" label, so while it is hidden none of them
             ' can show.
             Panel1.ForeColor = Color.White
