@@ -1,5 +1,5 @@
 ''' <summary>
-''' One test a job of the SUPER game, through SUPER.Form1 as the program's start creates it.
+''' Tests of what the SUPER game does, through SUPER.Form1 as the program's start creates it.
 ''' </summary>
 Public Class Form1Tests
     Implements IDisposable

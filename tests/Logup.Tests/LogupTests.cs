@@ -12,7 +12,7 @@ using Super.ViewModels;
 using Xunit;
 
 /// <summary>
-/// One test a job of the registration screen, each against a fresh copy of the service stand-in
+/// Tests of what the registration screen does, each against a fresh copy of the service stand-in
 /// (stubs/serve.sh), checking over HTTP what it stored.
 /// </summary>
 public class LogupTests : IDisposable
